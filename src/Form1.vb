@@ -7,8 +7,9 @@ Public Class Form1
     ''' </summary>
     Public Shared Function GenerateSHA512String(inputString) As String
         Dim sha512 As Security.Cryptography.SHA512 = Security.Cryptography.SHA512.Create()
-        Dim bytes As Byte() = System.Text.Encoding.UTF8.GetBytes(inputString)
+        Dim bytes As Byte() = If(TypeOf inputString Is Byte(), inputString, System.Text.Encoding.UTF8.GetBytes(inputString))
         Dim hash As Byte() = sha512.ComputeHash(bytes)
+        sha512.Dispose()
 
         Dim stringBuilder As New System.Text.StringBuilder()
         For i As Integer = 0 To hash.Length - 1
@@ -70,29 +71,34 @@ Public Class Form1
             rbFile.Enabled = True
             rbText.Enabled = True
             tbText.Enabled = True
-            bCopy.Enabled = True
             hashText = ""
-            ' Clearing the box raises tbText_TextChanged, which disables bHash and bCopy again
-            ' after the re-enabling above.
+            ' Clearing the box raises tbText_TextChanged, which disables bHash and bCopy, so bCopy
+            ' is enabled after it to copy the new hash.
             tbText.Text = ""
+            bCopy.Enabled = True
         ElseIf rbFile.Checked = True And ofdFile.FileName <> "" Then
-            If FileLen(ofdFile.FileName) > 200000000 Then
-                MessageBox.Show("Our built-in failsafe app has detected that this file is too large to handle. If you want to risk losing all you non-saved work, then please e-mail us: support@hashapp.example", "ELVIFEN Failsafe", MessageBoxButtons.OK, MessageBoxIcon.Error)
-            Else
-                bHash.Enabled = False
-                rbFile.Enabled = False
-                rbText.Enabled = False
-                tbFile.Enabled = False
-                bCopy.Enabled = False
-                ' The file is decoded to text and re-encoded as UTF-8, so this equals a hash of
-                ' the raw file bytes only for UTF-8 files without a byte order mark.
-                tbHashResult.Text = GenerateSHA512String(IO.File.ReadAllText(ofdFile.FileName))
-                bHash.Enabled = True
-                rbFile.Enabled = True
-                rbText.Enabled = True
-                tbFile.Enabled = True
-                bCopy.Enabled = True
-            End If
+            Try
+                If FileLen(ofdFile.FileName) > 200000000 Then
+                    MessageBox.Show("Our built-in failsafe app has detected that this file is too large to handle. If you want to risk losing all you non-saved work, then please e-mail us: support@hashapp.example", "ELVIFEN Failsafe", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Else
+                    bHash.Enabled = False
+                    rbFile.Enabled = False
+                    rbText.Enabled = False
+                    tbFile.Enabled = False
+                    bCopy.Enabled = False
+                    Try
+                        tbHashResult.Text = GenerateSHA512String(IO.File.ReadAllBytes(ofdFile.FileName))
+                    Finally
+                        bHash.Enabled = True
+                        rbFile.Enabled = True
+                        rbText.Enabled = True
+                        tbFile.Enabled = True
+                        bCopy.Enabled = True
+                    End Try
+                End If
+            Catch ex As Exception
+                MessageBox.Show(ex.Message, "ELVIFEN Failsafe", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            End Try
         End If
     End Sub
 
@@ -112,6 +118,6 @@ Public Class Form1
     End Sub
 
     Private Sub bCopy_Click(sender As Object, e As EventArgs) Handles bCopy.Click
-        My.Computer.Clipboard.SetText(tbHashResult.Text)
+        If tbHashResult.Text <> "" Then My.Computer.Clipboard.SetText(tbHashResult.Text)
     End Sub
 End Class

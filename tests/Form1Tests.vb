@@ -19,6 +19,20 @@ Public Class Form1Tests
         Return path
     End Function
 
+    ' Clicks the button and closes the message box that the click shows; returns the box's title.
+    Private Shared Function ClickAndCloseMessage(button As Button) As String
+        Dim title As String = Nothing
+        Using closer As New Timer With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) TypeOf f IsNot HashX.Form1)
+                                        If box IsNot Nothing Then title = box.Text : box.Close()
+                                    End Sub
+            closer.Start()
+            button.PerformClick()
+        End Using
+        Return title
+    End Function
+
     <Fact>
     Public Sub HashesTypedTextAndClearsTheBox()
         Using form = ShownForm()
@@ -38,19 +52,39 @@ Public Class Form1Tests
             form.bHash.PerformClick()
             Assert.Equal(AbcHash, form.tbHashResult.Text)
             Assert.True(form.bCopy.Enabled)
+            ' The hash is of the file's bytes, byte order mark included.
+            IO.File.WriteAllText(path, "abc", New Text.UTF8Encoding(True))
+            form.bHash.PerformClick()
+            Assert.Equal("425B785B83DAA789E6B031CE57C8C997F083453EEA3201183BF6DF5C877B6088C1003BBA810BCC3B2A370BEAF98FCBEE4123CA193BBEBCDE69AA969E1A6B79A9", form.tbHashResult.Text)
             IO.File.Delete(path)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportsAFileThatCannotBeRead()
+        Using form = ShownForm()
+            Dim path As String = ChooseFile(form, "abc")
+            Using IO.File.Open(path, IO.FileMode.Open, IO.FileAccess.Read, IO.FileShare.None)
+                Assert.Equal("ELVIFEN Failsafe", ClickAndCloseMessage(form.bHash))
+            End Using
+            Assert.True(form.rbText.Enabled)
+            IO.File.Delete(path)
+            Assert.Equal("ELVIFEN Failsafe", ClickAndCloseMessage(form.bHash))
         End Using
     End Sub
 
     <Fact>
     Public Sub CopiesTheShownHash()
         Using form = ShownForm()
-            Dim path As String = ChooseFile(form, "abc")
-            form.bHash.PerformClick()
+            form.rbText.Checked = True
+            form.tbText.Text = "abc"
             Clipboard.SetText("old")
+            ' Nothing is hashed yet, so there is nothing to copy.
+            form.bCopy.PerformClick()
+            Assert.Equal("old", Clipboard.GetText())
+            form.bHash.PerformClick()
             form.bCopy.PerformClick()
             Assert.Equal(AbcHash, Clipboard.GetText())
-            IO.File.Delete(path)
         End Using
     End Sub
 
