@@ -5,9 +5,9 @@ Public Class Form1
     ''' Returns 128 uppercase hex characters: each of the 64 hash bytes becomes two digits, so 0x0A
     ''' gives "0A".
     ''' </summary>
-    Public Shared Function GenerateSHA512String(inputString) As String
+    Public Shared Function GenerateSHA512String(input) As String
         Dim sha512 As Security.Cryptography.SHA512 = Security.Cryptography.SHA512.Create()
-        Dim bytes As Byte() = If(TypeOf inputString Is Byte(), inputString, System.Text.Encoding.UTF8.GetBytes(inputString))
+        Dim bytes As Byte() = If(TypeOf input Is Byte(), input, System.Text.Encoding.UTF8.GetBytes(input))
         Dim hash As Byte() = sha512.ComputeHash(bytes)
         sha512.Dispose()
 
